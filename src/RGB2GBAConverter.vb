@@ -151,11 +151,8 @@ Public Class RGB2GBAConverter
     End Sub
 
     Private Sub GBA2RGB(gba As String, ByRef r As Integer, ByRef g As Integer, ByRef b As Integer)
-        ' On a wrong length this returns without throwing, so r, g and b keep the values the
-        ' caller passed in.
         If gba.Length <> 4 Then
-            MsgBox("Input must be 4 hex digits")
-            Exit Sub
+            Throw New Exception("Input must be 4 hex digits")
         End If
         Dim hexL, hexU As String
         ' The input holds the low byte first, so the two pairs are swapped back before the bits
