@@ -37,9 +37,9 @@ Public Class RGB2GBAConverterTests
     <Fact>
     Public Sub ConvertGbaFillsRgbAndHex()
         Using form = Shown()
-            form.Controls("tBGBA").Text = "1F7C"
+            form.Controls("tBGBA").Text = "1F02"
             Click(form, "Button2")
-            Assert.Equal({"248", "0", "248", "F800F8"}, Texts(form, "tBR", "tBG", "tBB", "tBH"))
+            Assert.Equal({"248", "128", "0", "F88000"}, Texts(form, "tBR", "tBG", "tBB", "tBH"))
         End Using
     End Sub
 
