@@ -159,24 +159,23 @@ Public Class RGB2GBAConverter
         ' are read.
         hexU = gba.Substring(2, 2)
         hexL = gba.Substring(0, 2)
-        Dim binU, binL, gesBin, binr, ming, minb As String
+        Dim binU, binL, gesBin, binr, bing, binb As String
         binU = hexToBin(hexU)
         binL = hexToBin(hexL)
         gesBin = binU & binL
         Dim r5, g5, b5 As String
-        ' Here r5 holds the blue field and b5 the red field; the assignments to r and b below
-        ' follow the bit positions, not the names.
-        r5 = gesBin.Substring(1, 5)
+        ' Bit 15 is skipped, then blue, green and red take five bits each from high to low.
+        b5 = gesBin.Substring(1, 5)
         g5 = gesBin.Substring(6, 5)
-        b5 = gesBin.Substring(11, 5)
+        r5 = gesBin.Substring(11, 5)
         ' Appending three zeros multiplies by 8, so each channel lands in 0..248; "1F00" yields
         ' r=248, g=0, b=0.
-        ming = r5 & "000"
-        binr = g5 & "000"
-        minb = b5 & "000"
-        r = bin2Int(minb)
-        g = bin2Int(binr)
-        b = bin2Int(ming)
+        binb = b5 & "000"
+        bing = g5 & "000"
+        binr = r5 & "000"
+        r = bin2Int(binr)
+        g = bin2Int(bing)
+        b = bin2Int(binb)
     End Sub
 
     ''' <summary>
